@@ -27,6 +27,7 @@ Public Class Form1
     ''' process.
     ''' </summary>
     Private Shared _mutex As System.Threading.Mutex
+    Private Shared _lockFile As IO.FileStream
 
     Private Declare Function HideCaret Lib "user32.dll" (ByVal hwnd As IntPtr) As Integer
     Private Declare Function ShowCaret Lib "user32.dll" (ByVal hwnd As IntPtr) As Integer
@@ -322,6 +323,17 @@ Public Class Form1
             True, _
             My.Application.Info.AssemblyName.ToString(), _
             createdNew)
+
+        ' Mono keeps a named mutex inside its own process. A lock on a file, which every process
+        ' sees, tells the same there, and is held as long as the mutex.
+        If createdNew Then
+            Try
+                _lockFile = New IO.FileStream(IO.Path.Combine(IO.Path.GetTempPath(), My.Application.Info.AssemblyName & ".lock"), IO.FileMode.OpenOrCreate)
+                _lockFile.Lock(0, 1)
+            Catch ex As IO.IOException
+                createdNew = False
+            End Try
+        End If
 
         ' Returns True when another instance already holds the mutex.
         If Not createdNew Then
