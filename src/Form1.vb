@@ -702,6 +702,7 @@ Public Class Form1
                         fileTitle = objFusenData2.GetData.Details()
                         If objFusenData2.GetData.Details.Length > 0 Then
                             fileTitle = fileTitle.Replace(vbCrLf, "")
+                            fileTitle = fileTitle.Replace(vbLf, "")
                             fileTitle = fileTitle.Replace(vbTab, "")
                         End If
                         ' The menu text is the first 10 characters of the note with line breaks

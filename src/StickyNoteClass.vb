@@ -32,8 +32,9 @@ Public Class StickyNoteClass
         If strFileFullPath = "" Then
             strFileFullPath = strDataFileFullPath
         End If
+        ' Line breaks are written as character references, so a reader keeps CR LF as it was.
         Try
-            Using objWriter As New IO.StreamWriter(strFileFullPath)
+            Using objWriter As Xml.XmlWriter = Xml.XmlWriter.Create(strFileFullPath, New Xml.XmlWriterSettings With {.Indent = True, .NewLineHandling = Xml.NewLineHandling.Entitize})
                 Call New Xml.Serialization.XmlSerializer(GetType(StickyNoteData)).Serialize(objWriter, objData)
             End Using
             Return True
