@@ -24,6 +24,7 @@ Module Helpers
         Dim objNote As New StickyNoteClass
         Threading.Thread.Sleep(2)
         objNote.GetData.Details = strDetails
+        objNote.GetData.X = 100 : objNote.GetData.Y = 100 : objNote.GetData.Width = 200 : objNote.GetData.Height = 150
         objNote.GetData.EnableFlg = bolEnable
         objNote.SetDataFileFullPath(strFolder & "note" & objNote.GetData.CreatedTime & ".xml")
         objNote.Save("")
@@ -158,6 +159,26 @@ Module Helpers
     Sub StopNorremex()
         Process.Start("pkill", "-KILL -f " & Text.RegularExpressions.Regex.Escape(NorremexExe())).WaitForExit()
     End Sub
+
+    ''' <summary>
+    ''' Right-clicks the note's window and presses the keys in its menu, as a user does.
+    ''' </summary>
+    Sub UseMenu(ByVal strCreatedTime As String, ByVal strKeys As String)
+        Process.Start("xdotool", "search --sync --onlyvisible --name StickyNote" & strCreatedTime &
+                      " mousemove --window %1 20 20 click 3 sleep 1").WaitForExit()
+        Process.Start("xdotool", "key --delay 300 " & strKeys).WaitForExit()
+    End Sub
+
+    ''' <summary>
+    ''' Where and how large the note's windows are on the screen, each different one once.
+    ''' </summary>
+    Function WindowPlaces(ByVal strCreatedTime As String) As String()
+        Dim objStart As New ProcessStartInfo("xdotool", "search --name StickyNote" & strCreatedTime & " getwindowgeometry %@")
+        objStart.UseShellExecute = False
+        objStart.RedirectStandardOutput = True
+        Return Process.Start(objStart).StandardOutput.ReadToEnd().Split(ControlChars.Lf) _
+            .Where(Function(l) l.StartsWith("  ")).Select(Function(l) l.Trim()).Distinct().ToArray()
+    End Function
 
     Function CountNorremex() As Integer
         Dim objStart As New ProcessStartInfo("pgrep", "-c -f " & Text.RegularExpressions.Regex.Escape(NorremexExe()))

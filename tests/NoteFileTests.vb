@@ -49,6 +49,7 @@ Public Class NoteFileTests
                 Assert.Equal("open me|120|90|320|210|24|4|0.7|True",
                              String.Join("|", .Details, .X, .Y, .Width, .Height, .FontSize, .Importance, .Opacity, .TopMost))
             End With
+            Assert.Equal({"Position: 120,90 (screen: 0)", "Geometry: 320x210"}, WindowPlaces(objNote.GetData.CreatedTime))
         Finally
             StopNorremex()
         End Try
