@@ -1,9 +1,7 @@
 ' Stand-in for SAPI's SpVoice, for Linux only: there is no COM or SAPI here, and
 ' CreateObject("SAPI.SpVoice") finds this class by its ProgId. The voices and the speech come
 ' from espeak-ng. Only the members that SpeakClass calls are here.
-Imports System.Runtime.InteropServices
-
-<ProgId("SAPI.SpVoice")>
+<Runtime.InteropServices.ProgId("SAPI.SpVoice")>
 Public Class SpVoice
 
     Public Voice As SpObjectToken

@@ -1,9 +1,7 @@
 ' Stand-in for Windows Script Host's WScript.Shell, for Linux only: there is no COM here, and
 ' CreateObject("WScript.Shell") finds this class by its ProgId. Only the shortcut members that
 ' Form1 calls are here.
-Imports System.Runtime.InteropServices
-
-<ProgId("WScript.Shell")>
+<Runtime.InteropServices.ProgId("WScript.Shell")>
 Public Class WshShell
 
     Public Function CreateShortcut(ByVal strPathLink As String) As WshShortcut

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Jobs 4 to 8 and 12 to 15: editing, moving and resizing the note, new and reopened notes, and
 ''' the size, colour, transparency and top-most items; then the rules they rest on.
