@@ -58,6 +58,8 @@ Public Class Form1
                 FindDataFile()
             End If
         Else
+            ' Holds the mutex too, so a note started while only this one runs comes up blank.
+            Call CheckMutex()
             If CheckArgument() Then
 
             Else
@@ -324,15 +326,18 @@ Public Class Form1
             My.Application.Info.AssemblyName.ToString(), _
             createdNew)
 
-        ' Mono keeps a named mutex inside its own process. A lock on a file, which every process
-        ' sees, tells the same there, and is held as long as the mutex.
+        ' Mono keeps a named mutex inside its own process. Locks on a file, which every process
+        ' sees, tell the same there: each note process locks the byte at its process id, and the
+        ' whole file locks only when no other note process runs.
         If createdNew Then
             Try
-                _lockFile = New IO.FileStream(IO.Path.Combine(IO.Path.GetTempPath(), My.Application.Info.AssemblyName & ".lock"), IO.FileMode.OpenOrCreate)
-                _lockFile.Lock(0, 1)
+                _lockFile = New IO.FileStream(IO.Path.Combine(IO.Path.GetTempPath(), My.Application.Info.AssemblyName & ".lock"), IO.FileMode.OpenOrCreate, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
+                _lockFile.Lock(0, Integer.MaxValue)
+                _lockFile.Unlock(0, Integer.MaxValue)
             Catch ex As IO.IOException
                 createdNew = False
             End Try
+            _lockFile.Lock(Process.GetCurrentProcess().Id, 1)
         End If
 
         ' Returns True when another instance already holds the mutex.
@@ -765,6 +770,7 @@ Public Class Form1
             objDialog.GetData(objFusenData)
             Call SaveMyDateFile()
         End If
+        objDialog.Dispose()
 
     End Sub
 

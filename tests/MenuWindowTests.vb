@@ -75,22 +75,25 @@ Public Class MenuWindowTests
 
     <Fact>
     Public Sub NewNote_StartsABlankNoteInANewProcess()
-        NewDataFolder()
-        Dim strFile As String = WriteNote(NorremexFolder(), "今のメモ")
-        Try
-            StartNorremex("")
-            Assert.True(WaitOpened(strFile))
+        ' From the first instance, and from a note opened by its file while no first instance runs.
+        For Each strStart As String In {"", "file"}
+            NewDataFolder()
+            Dim strFile As String = WriteNote(NorremexFolder(), "今のメモ")
+            Try
+                StartNorremex(If(strStart = "", "", """" & strFile & """"))
+                Assert.True(WaitOpened(strFile))
 
-            UseMenu(ReadNote(strFile).CreatedTime, "m Return")
+                UseMenu(ReadNote(strFile).CreatedTime, "m Return")
 
-            Assert.True(WaitFor(Function() IO.Directory.GetFiles(NorremexFolder()).Length = 2))
-            Assert.True(WaitFor(Function() CountNorremex() = 2))
-            Dim strNew As String = IO.Directory.GetFiles(NorremexFolder()).Single(Function(f) f <> strFile)
-            Assert.True(WaitOpened(strNew))
-            Assert.Equal("", ReadNote(strNew).Details)
-        Finally
-            StopNorremex()
-        End Try
+                Assert.True(WaitFor(Function() IO.Directory.GetFiles(NorremexFolder()).Length = 2), strStart)
+                Assert.True(WaitFor(Function() CountNorremex() = 2))
+                Dim strNew As String = IO.Directory.GetFiles(NorremexFolder()).Single(Function(f) f <> strFile)
+                Assert.True(WaitOpened(strNew))
+                Assert.Equal("", ReadNote(strNew).Details)
+            Finally
+                StopNorremex()
+            End Try
+        Next
     End Sub
 
     <Fact>
