@@ -103,7 +103,7 @@ Public Class Dialog_Alerm
         Me.Close()
     End Sub
 
-    Private Sub Dialog1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Dialog_Alerm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         DateTimePickerAlermTime.Format = DateTimePickerFormat.Custom
         DateTimePickerAlermTime.CustomFormat = "yyyy年MM月dd日 HH時mm分"

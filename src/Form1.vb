@@ -159,7 +159,7 @@ Public Class Form1
         ' and in the read-aloud command.
         objFusenData.GetData().AlermVoiceItemNumber = objSpeak.GetVoiceItemNumber("411", 1)
 
-        SaveMyDateFile()
+        SaveMyDataFile()
 
     End Sub
 
@@ -175,7 +175,7 @@ Public Class Form1
             End Try
         Else
             objFusenData.GetData().EnableFlg = False
-            SaveMyDateFile()
+            SaveMyDataFile()
         End If
     End Sub
 
@@ -370,7 +370,7 @@ Public Class Form1
             ' process with the quoted path as argument, so the children do not rescan.
             If objFusenData.GetDataFileFullPath = ("") Then
                 '最初の親プロセスが自分の固有データファイルを検索
-                If ReadMyDateFile(GetSaveDataFolder() & strFileName) = True Then
+                If ReadMyDataFile(GetSaveDataFolder() & strFileName) = True Then
                     'データファイルが存在していたらtrue
                     bolExists = True
                     '自分の固有データファイルのパスを保存
@@ -398,7 +398,7 @@ Public Class Form1
         ' A missing file returns False and the note closes. A file that exists but fails to load
         ' or has empty text is deleted before closing.
         If Dir(strFileName) <> "" Then
-            If ReadMyDateFile(strFileName) = True Then
+            If ReadMyDataFile(strFileName) = True Then
                 '自分の固有データファイルが読み込めたらtrue
                 bolExists = True
                 '自分の固有データファイルのパスを保存
@@ -413,7 +413,7 @@ Public Class Form1
         Return bolExists
     End Function
 
-    Private Function ReadMyDateFile(ByVal strFileFullPath As String) As Boolean
+    Private Function ReadMyDataFile(ByVal strFileFullPath As String) As Boolean
         '固有のXMLファイルを読み込む
 
         If objFusenData.Load(strFileFullPath) Then
@@ -428,7 +428,7 @@ Public Class Form1
         End If
     End Function
 
-    Private Function SaveMyDateFile() As Boolean
+    Private Function SaveMyDataFile() As Boolean
         ' Every settings change ends here. The current text, size, position and font are copied
         ' from the form before saving, so what the form shows is what gets written.
         objFusenData.GetData.Details = TextBox1.Text
@@ -526,7 +526,7 @@ Public Class Form1
             ' following alarm.
             Timer1_Tick_RepeatSet()
 
-            SaveMyDateFile()
+            SaveMyDataFile()
 
             'スクリーンセイバー起動を防ぐ
             '起動してたら解除
@@ -638,7 +638,7 @@ Public Class Form1
     End Sub
 
     'サブメニューから付箋を開く
-    Private Sub ContextMenuStrip1_DropDownClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ContextMenuStrip_Main_DropDownClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim strFileName As String
         Dim strStartCommand As String
@@ -658,7 +658,7 @@ Public Class Form1
     End Sub
 
     'コンテキストメニューのポップアップオープン
-    Private Sub ContextMenuStrip1_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip_Main.Opening
+    Private Sub ContextMenuStrip_Main_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip_Main.Opening
         ' The list of closed notes and the startup check are rebuilt each time the menu opens,
         ' because other note processes can change both.
         Call ReCreateToolStripMenuItem()
@@ -692,7 +692,7 @@ Public Class Form1
         ' is unhooked and disposed.
         For i = メモの作成MToolStripMenuItem.DropDownItems.Count - 1 To 2 Step -1
             tsmiNew = メモの作成MToolStripMenuItem.DropDownItems(i)
-            RemoveHandler tsmiNew.Click, AddressOf ContextMenuStrip1_DropDownClick
+            RemoveHandler tsmiNew.Click, AddressOf ContextMenuStrip_Main_DropDownClick
             メモの作成MToolStripMenuItem.DropDownItems(i).Dispose()
         Next
 
@@ -722,7 +722,7 @@ Public Class Form1
                             ' as its slot in aryAnotherNoteFilePath. The first item added lands at
                             ' position 2.
                             tsmiNew = メモの作成MToolStripMenuItem.DropDown.Items.Add(fileDetails)
-                            AddHandler tsmiNew.Click, AddressOf ContextMenuStrip1_DropDownClick
+                            AddHandler tsmiNew.Click, AddressOf ContextMenuStrip_Main_DropDownClick
                             メモの作成MToolStripMenuItem.DropDownItems(メモの作成MToolStripMenuItem.DropDownItems.Count - 1).Tag = メモの作成MToolStripMenuItem.DropDownItems.Count - 1
                             aryAnotherNoteFilePath(メモの作成MToolStripMenuItem.DropDownItems.Count - 1) = GetSaveDataFolder() & FileName
                         End If
@@ -768,7 +768,7 @@ Public Class Form1
 
         If objDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             objDialog.GetData(objFusenData)
-            Call SaveMyDateFile()
+            Call SaveMyDataFile()
         End If
         objDialog.Dispose()
 
@@ -777,7 +777,7 @@ Public Class Form1
     '文字の大きさ
     Private Sub ToolStripMenuItem_FontSize96_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_FontSize96.Click
         ' FONTSIZE entries 0 to 3 must stay in the same order as the items in
-        ' CheckedTooStripMenuItem_FontSize.
+        ' CheckedToolStripMenuItem_FontSize.
         ChangeFontSize(FONTSIZE(0))
     End Sub
 
@@ -801,14 +801,14 @@ Public Class Form1
         ' A size matching no FONTSIZE entry leaves every size item unchecked.
         For i As Integer = 0 To FONTSIZE.Length - 1
             If size = FONTSIZE(i) Then
-                CheckedTooStripMenuItem_FontSize(i)
+                CheckedToolStripMenuItem_FontSize(i)
             End If
         Next
 
-        Call SaveMyDateFile()
+        Call SaveMyDataFile()
     End Sub
 
-    Private Sub CheckedTooStripMenuItem_FontSize(ByVal iCheckNumber As Integer)
+    Private Sub CheckedToolStripMenuItem_FontSize(ByVal iCheckNumber As Integer)
         Dim apItem(3) As ToolStripMenuItem
         apItem(0) = ToolStripMenuItem_FontSize96
         apItem(1) = ToolStripMenuItem_FontSize24
@@ -879,7 +879,7 @@ Public Class Form1
         objFusenData.GetData.ForeColor_ARGB = TEXTBOXFORECOLOR(num).ToArgb()
         objFusenData.GetData.Importance = num
 
-        SaveMyDateFile()
+        SaveMyDataFile()
     End Sub
 
     '透明度
@@ -929,14 +929,14 @@ Public Class Form1
         Me.Opacity = dOpacity
         objFusenData.GetData.Opacity = dOpacity
 
-        CheckedTooStripMenuItem_Opacity(dOpacity * 10)
+        CheckedToolStripMenuItem_Opacity(dOpacity * 10)
 
         Me.Opacity = dOpacity
 
-        SaveMyDateFile()
+        SaveMyDataFile()
     End Sub
 
-    Private Sub CheckedTooStripMenuItem_Opacity(ByVal iCheckNumber As Integer)
+    Private Sub CheckedToolStripMenuItem_Opacity(ByVal iCheckNumber As Integer)
         Dim apItem(9) As ToolStripMenuItem
         apItem(0) = ToolStripMenuItem_Opacity0
         apItem(1) = ToolStripMenuItem_Opacity10
@@ -976,7 +976,7 @@ Public Class Form1
         最前面表示モードToolStripMenuItem.Checked = style
         objFusenData.GetData.TopMost = style
 
-        SaveMyDateFile()
+        SaveMyDataFile()
     End Sub
 
     Private Sub スタートアップへ登録ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles スタートアップへ登録ToolStripMenuItem.Click
@@ -1010,16 +1010,16 @@ Public Class Form1
 
         End If
 
-        SaveMyDateFile()
+        SaveMyDataFile()
     End Sub
 
     Private Sub ToolStripMenuItem_About_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_About.Click
-        Dim x As Form
+        Dim objDialog As Form
 
-        x = New Dialog_about(GetSaveDataFolder(), objFusenData.GetDataFileName())
-        x.ShowDialog()
+        objDialog = New Dialog_about(GetSaveDataFolder(), objFusenData.GetDataFileName())
+        objDialog.ShowDialog()
 
-        SaveMyDateFile()
+        SaveMyDataFile()
     End Sub
 
     '付箋をはがす（閉じる）
