@@ -13,7 +13,7 @@ Public Class Dialog_about
     End Sub
 
     Private Sub Dialog_about_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Label_SoftName.Text = My.Application.Info.AssemblyName.ToString
+        Label_SoftName.Text = My.Application.Info.AssemblyName
         Label_VersionNumber.Text = My.Application.Info.Version.ToString()
         'データ関連表示
         TextBox_DataFolder.Text = strDataFolder

@@ -143,7 +143,7 @@ Public Class Form1
 
         'スタートアップの登録状況を確認
 
-        If SearchFile(System.Environment.GetFolderPath(Environment.SpecialFolder.Startup), My.Application.Info.AssemblyName.ToString & ".lnk") Then
+        If SearchFile(System.Environment.GetFolderPath(Environment.SpecialFolder.Startup), My.Application.Info.AssemblyName & ".lnk") Then
             スタートアップへ登録ToolStripMenuItem.Checked = True
         Else
             スタートアップへ登録ToolStripMenuItem.Checked = False
@@ -286,7 +286,7 @@ Public Class Form1
         End If
 
         ' Read aloud is offered only when there is text.
-        If TextBox1.Text.ToString = "" Then
+        If TextBox1.Text = "" Then
             読み上げるRToolStripMenuItem.Enabled = False
         Else
             読み上げるRToolStripMenuItem.Enabled = True
@@ -316,14 +316,13 @@ Public Class Form1
 
     '多重起動かどうか
     Private Function CheckMutex() As Boolean
-        Dim bolMultiple As Boolean
         Dim createdNew As Boolean
 
         ' Ownership is requested at creation, so createdNew is True only in the first process to
         ' use this name, the assembly name.
         _mutex = New System.Threading.Mutex( _
             True, _
-            My.Application.Info.AssemblyName.ToString(), _
+            My.Application.Info.AssemblyName, _
             createdNew)
 
         ' Mono keeps a named mutex inside its own process. Locks on a file, which every process
@@ -341,12 +340,7 @@ Public Class Form1
         End If
 
         ' Returns True when another instance already holds the mutex.
-        If Not createdNew Then
-            bolMultiple = True
-        Else
-            bolMultiple = False
-        End If
-        Return bolMultiple
+        Return Not createdNew
     End Function
 
     'データファイルがある場合、子プロセスを生成
@@ -394,7 +388,7 @@ Public Class Form1
 
         bolExists = False
 
-        strFileName = System.Environment.GetCommandLineArgs.GetValue(1).ToString()
+        strFileName = System.Environment.GetCommandLineArgs(1)
         ' A missing file returns False and the note closes. A file that exists but fails to load
         ' or has empty text is deleted before closing.
         If Dir(strFileName) <> "" Then
@@ -663,7 +657,7 @@ Public Class Form1
         ' because other note processes can change both.
         Call ReCreateToolStripMenuItem()
 
-        If SearchFile(System.Environment.GetFolderPath(Environment.SpecialFolder.Startup), My.Application.Info.AssemblyName.ToString & ".lnk") Then
+        If SearchFile(System.Environment.GetFolderPath(Environment.SpecialFolder.Startup), My.Application.Info.AssemblyName & ".lnk") Then
             スタートアップへ登録ToolStripMenuItem.Checked = True
         Else
             スタートアップへ登録ToolStripMenuItem.Checked = False
@@ -698,7 +692,7 @@ Public Class Form1
 
         objFusenData2 = New StickyNoteClass
         For i = 0 To objDirInfo.GetFiles("*.xml", IO.SearchOption.AllDirectories).Length - 1
-            FileName = objDirInfo.GetFiles("*.xml", IO.SearchOption.AllDirectories).GetValue(i).name.ToString
+            FileName = objDirInfo.GetFiles("*.xml", IO.SearchOption.AllDirectories)(i).Name
 
             ' Skips this note's own file and any note that is open (EnableFlg True).
             If FileName <> objFusenData.GetDataFileName Then
@@ -752,7 +746,7 @@ Public Class Form1
             Exit Sub
         End If
 
-        If TextBox1.Text.ToString() = "" Then
+        If TextBox1.Text = "" Then
             Exit Sub
         End If
 
@@ -990,7 +984,7 @@ Public Class Form1
         If スタートアップへ登録ToolStripMenuItem.Checked Then
             スタートアップへ登録ToolStripMenuItem.Checked = False
 
-            strShortCutFilename = System.Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & My.Application.Info.AssemblyName.ToString & ".lnk"
+            strShortCutFilename = System.Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & My.Application.Info.AssemblyName & ".lnk"
 
             IO.File.Delete(strShortCutFilename)
 
@@ -1001,11 +995,11 @@ Public Class Form1
 
             ' WScript.Shell is reached through late binding to create the .lnk file.
             objWS = CreateObject("WScript.Shell")
-            strShortCutFilename = System.Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & My.Application.Info.AssemblyName.ToString & ".lnk"
+            strShortCutFilename = System.Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & My.Application.Info.AssemblyName & ".lnk"
 
             objShortCut = objWS.CreateShortcut(strShortCutFilename)
             objShortCut.Description = "付箋ソフト"
-            objShortCut.TargetPath = Application.StartupPath & "\" & My.Application.Info.AssemblyName.ToString & ".exe"
+            objShortCut.TargetPath = Application.StartupPath & "\" & My.Application.Info.AssemblyName & ".exe"
             objShortCut.Save()
 
         End If
