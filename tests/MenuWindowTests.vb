@@ -1,6 +1,6 @@
 ''' <summary>
-''' Jobs 4 to 8 and 12 to 15: editing, moving and resizing the note, new and reopened notes, and
-''' the size, colour, transparency and top-most items; then the rules they rest on.
+''' Editing, moving and resizing the note, new and reopened notes, and the size, colour,
+''' transparency and top-most items; then the rules they rest on.
 ''' </summary>
 Public Class MenuWindowTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 1, 2, 3, 18 and 19: a note's life from its file to closing or deleting it.
+''' A note's life from its file to closing or deleting it.
 ''' </summary>
 Public Class NoteFileTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 9, 10 and 11: reading aloud, the alarm dialog and the alarm itself.
+''' Reading aloud, the alarm dialog and the alarm itself.
 ''' </summary>
 Public Class SpeechAlarmTests
 

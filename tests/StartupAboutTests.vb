@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 16 and 17: the shortcut in the Startup folder, and the About dialog.
+''' The shortcut in the Startup folder, and the About dialog.
 ''' </summary>
 Public Class StartupAboutTests
 
