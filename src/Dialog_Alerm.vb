@@ -130,9 +130,9 @@ Public Class Dialog_Alerm
         DateTimePickerAlermTime.Text = AlermTime
 
         ' An empty voice name disables every option that uses speech.
-        Dim sc As New SpeakClass
-        If sc.GetVoiceName(AlermVoiceItemNumber) <> "" Then
-            Label_VoiceAct.Text = sc.GetVoiceName(AlermVoiceItemNumber)
+        Dim objSpeak As New SpeakClass
+        If objSpeak.GetVoiceName(AlermVoiceItemNumber) <> "" Then
+            Label_VoiceAct.Text = objSpeak.GetVoiceName(AlermVoiceItemNumber)
         Else
 
             Label_声の出演.Visible = False
